@@ -274,6 +274,7 @@ Public Class ADUserMang
 
     Private Sub cmdEdt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdEdt.Click
         If AddMode = vbEmpty Then AddMode = vbNull
+        oldCode = userid.Text
         ActiForm()
     End Sub
 
