@@ -64,6 +64,20 @@ Module TestDb
         tmr.Dispose()
     End Sub
 
+    'Shows frm in its own message loop, as the program runs it (DoEvents under Mono hands keys to no form),
+    'runs each step on a tick of its own, then closes frm
+    Friend Sub RunModal(ByVal frm As Form, ByVal ParamArray mSteps() As Action)
+        Dim ctr As Integer = 0
+        Dim tmr As New Timer With {.Interval = 300}
+        AddHandler tmr.Tick, Sub()
+                                 If ctr < mSteps.Length Then mSteps(ctr)() Else frm.Close()
+                                 ctr += 1
+                             End Sub
+        tmr.Start()
+        frm.ShowDialog()
+        tmr.Dispose()
+    End Sub
+
     'The text of the message box that mAction shows, "" when it shows none
     Friend Function MessageOf(ByVal mAction As Action) As String
         Dim sText As String = ""
