@@ -286,6 +286,7 @@ Public Class ADUserMang
         Dim dt As DataTable
         misErrors = vbEmpty
         Dim jj As Integer
+        DataGridView1.EndEdit()
         If misErrors <= 0 And Len(Trim(userid.Text)) <= 0 Then
             Dim sValid As VariantType = MsgBox("User Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1

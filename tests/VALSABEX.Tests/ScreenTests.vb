@@ -95,7 +95,8 @@ Public Class ScreenTests
             frm.usertype.Checked = True
             frm.bdateentry.Checked = False
             frm.Appalow_cons1.Checked = True
-            frm.DataGridView1.Rows(1).Cells("alowadd").Value = True
+            Dim cell As Rectangle = frm.DataGridView1.GetCellDisplayRectangle(frm.DataGridView1.Columns("alowadd").Index, 1, False)
+            ClickAt(frm.DataGridView1, New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
             frm.cmdSav.PerformClick()
             Dim dt As DataTable = Query("SELECT * FROM adusers WHERE userid = 'DAVE'")
             Assert.Equal({"Dave", "d@x", "secret", "A", "ACTIVE"}, {"username", "emailid", "userpwd", "usertype", "userstatus"}.Select(Function(c) dt.Rows(0).Item(c)))

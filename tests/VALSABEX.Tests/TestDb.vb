@@ -43,6 +43,13 @@ Module TestDb
         Pump()
     End Sub
 
+    Friend Sub ClickAt(ByVal ctl As Control, ByVal pt As Point)
+        FocusWindow(ctl.FindForm())
+        pt = ctl.PointToScreen(pt)
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+        Pump()
+    End Sub
+
     Friend Sub Pump()
         For i As Integer = 1 To 5
             Application.DoEvents()
