@@ -360,27 +360,27 @@ Public Class ADUserMang
                 mQuery = mQuery & "iscancel,audtuser,audtdate) "
                 mQuery = mQuery & "values('" & SqlText(userid.Text) & "',"
                 mQuery = mQuery & "'" & Me.DataGridView1.Rows(jj).Cells(1).Value & "',"
-                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(3).Value), "", DataGridView1.Rows(jj).Cells(3).Value)) >= 1 Then
+                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(3).Value), "", DataGridView1.Rows(jj).Cells(3).Value)) <> 0 Then
                     mQuery = mQuery & "1,"
                 Else
                     mQuery = mQuery & "0,"
                 End If
-                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(4).Value), "", DataGridView1.Rows(jj).Cells(4).Value)) >= 1 Then
+                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(4).Value), "", DataGridView1.Rows(jj).Cells(4).Value)) <> 0 Then
                     mQuery = mQuery & "1,"
                 Else
                     mQuery = mQuery & "0,"
                 End If
-                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(5).Value), "", DataGridView1.Rows(jj).Cells(5).Value)) >= 1 Then
+                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(5).Value), "", DataGridView1.Rows(jj).Cells(5).Value)) <> 0 Then
                     mQuery = mQuery & "1,"
                 Else
                     mQuery = mQuery & "0,"
                 End If
-                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(6).Value), "", DataGridView1.Rows(jj).Cells(6).Value)) >= 1 Then
+                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(6).Value), "", DataGridView1.Rows(jj).Cells(6).Value)) <> 0 Then
                     mQuery = mQuery & "1,"
                 Else
                     mQuery = mQuery & "0,"
                 End If
-                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(7).Value), "", DataGridView1.Rows(jj).Cells(7).Value)) >= 1 Then
+                If Val(IIf(IsDBNull(DataGridView1.Rows(jj).Cells(7).Value), "", DataGridView1.Rows(jj).Cells(7).Value)) <> 0 Then
                     mQuery = mQuery & "1,"
                 Else
                     mQuery = mQuery & "0,"

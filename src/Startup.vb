@@ -32,7 +32,8 @@ Module Startup
             If row.Item("menuid") = mMenuId Then
                 sMenudesc = row.Item("menudesc")
                 For Each mRight As String In {"alowadd", "alowedt", "alowdel", "alowprnt"}
-                    sAccess = sAccess & IIf(IsDBNull(row.Item(mRight)), 0, row.Item(mRight))
+                    '1 or 0, whether the engine hands the right over as Boolean or as a number
+                    sAccess = sAccess & IIf(IsDBNull(row.Item(mRight)) OrElse Not CBool(row.Item(mRight)), 0, 1)
                 Next
             End If
         Next

@@ -1,5 +1,7 @@
 -- The tables of the User Profile screen and its data calls, for MySQL and MariaDB.
--- Flags are INT; the dates the screen writes as text (inactdate) are text columns.
+-- Flags are INT, but for the five rights that the permission grid shows as check boxes: those are
+-- BOOLEAN, which reaches the grid as Boolean (Mono's check box cell shows and toggles no other type).
+-- The dates the screen writes as text (inactdate) are text columns.
 
 CREATE TABLE adusers (
   userid VARCHAR(10) NOT NULL PRIMARY KEY,
@@ -41,11 +43,11 @@ CREATE TABLE admenu (
 CREATE TABLE aduserauth (
   userid VARCHAR(10) NOT NULL,
   menuid VARCHAR(20) NOT NULL,
-  alowview INT,
-  alowadd INT,
-  alowedt INT,
-  alowdel INT,
-  alowprnt INT,
+  alowview BOOLEAN,
+  alowadd BOOLEAN,
+  alowedt BOOLEAN,
+  alowdel BOOLEAN,
+  alowprnt BOOLEAN,
   alowchck INT,
   iscancel INT,
   audtuser VARCHAR(20),

@@ -14,7 +14,7 @@ Public Class ScreenTests
             Dim rows = frm.DataGridView1.Rows.Cast(Of DataGridViewRow).ToList
             Assert.Equal({"ADUSERMANG", "FIN01"}, rows.Select(Function(r) r.Cells("menuid").Value))
             Assert.Equal({1, 2}, rows.Select(Function(r) CInt(r.Cells("rowid").Value)))
-            Assert.Equal(1, rows(0).Cells("alowedt").Value)
+            Assert.Equal(True, rows(0).Cells("alowedt").Value)
             Assert.IsType(Of DBNull)(rows(1).Cells("alowedt").Value)
         End Using
     End Sub
@@ -28,7 +28,7 @@ Public Class ScreenTests
             frm.cmdNext.PerformClick()
             Assert.Equal("CAROL", frm.userid.Text)
             Assert.Equal("Name CAROL", frm.username.Text)
-            Assert.Equal(1, frm.DataGridView1.Rows(0).Cells("alowview").Value)
+            Assert.Equal(True, frm.DataGridView1.Rows(0).Cells("alowview").Value)
             frm.cmdNext.PerformClick()
             Assert.Equal("CAROL", frm.userid.Text)
             frm.cmdPrev.PerformClick()
@@ -95,15 +95,14 @@ Public Class ScreenTests
             frm.usertype.Checked = True
             frm.bdateentry.Checked = False
             frm.Appalow_cons1.Checked = True
-            Dim cell As Rectangle = frm.DataGridView1.GetCellDisplayRectangle(frm.DataGridView1.Columns("alowadd").Index, 1, False)
-            ClickAt(frm.DataGridView1, New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
+            ClickCell(frm.DataGridView1, "alowadd", 1)
             frm.cmdSav.PerformClick()
             Dim dt As DataTable = Query("SELECT * FROM adusers WHERE userid = 'DAVE'")
             Assert.Equal({"Dave", "d@x", "secret", "A", "ACTIVE"}, {"username", "emailid", "userpwd", "usertype", "userstatus"}.Select(Function(c) dt.Rows(0).Item(c)))
             Assert.Equal({0, 1, 0}, {"bdateentry", "Appalow_cons1", "inactive"}.Select(Function(c) dt.Rows(0).Item(c)))
             dt = Query("SELECT menuid, alowadd FROM aduserauth WHERE userid = 'DAVE' ORDER BY menuid")
             Assert.Equal({"ADUSERMANG", "FIN01"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r.Item("menuid")))
-            Assert.Equal({0, 1}, dt.Rows.Cast(Of DataRow).Select(Function(r) r.Item("alowadd")))
+            Assert.Equal({False, True}, dt.Rows.Cast(Of DataRow).Select(Function(r) r.Item("alowadd")))
             Assert.Equal("DAVE", frm.userid.Text)
             Assert.True(frm.cmdNew.Enabled)
             Assert.False(frm.cmdSav.Enabled)
@@ -118,14 +117,14 @@ Public Class ScreenTests
             frm.cmdEdt.PerformClick()
             Assert.True(frm.userid.ReadOnly)
             frm.username.Text = "Bobby"
-            frm.DataGridView1.Rows(0).Cells("alowdel").Value = False
+            ClickCell(frm.DataGridView1, "alowdel", 0)
             frm.cmdSav.PerformClick()
             Assert.Equal("Bobby", Query("SELECT username FROM adusers WHERE userid = 'BOB'").Rows(0).Item(0))
-            Assert.Equal({1, 0}, Query("SELECT alowview, alowdel FROM aduserauth WHERE userid = 'BOB'").Rows(0).ItemArray)
+            Assert.Equal({True, False}, Query("SELECT alowview, alowdel FROM aduserauth WHERE userid = 'BOB'").Rows(0).ItemArray)
             frm.cmdNext.PerformClick()
             frm.cmdPrev.PerformClick()
             Assert.Equal("Bobby", frm.username.Text)
-            Assert.Equal(0, frm.DataGridView1.Rows(0).Cells("alowdel").Value)
+            Assert.Equal(False, frm.DataGridView1.Rows(0).Cells("alowdel").Value)
         End Using
     End Sub
 
@@ -183,7 +182,7 @@ Public Class ScreenTests
             frm.cmdSav.PerformClick()
             Dim dt As DataTable = Query("SELECT alowview, alowadd, alowedt, alowdel, alowprnt FROM aduserauth WHERE userid = 'BOB'")
             Assert.Equal(2, dt.Rows.Count)
-            Assert.All(dt.Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray), Sub(v) Assert.Equal(1, v))
+            Assert.All(dt.Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray), Sub(v) Assert.Equal(True, v))
         End Using
     End Sub
 

@@ -43,9 +43,11 @@ Module TestDb
         Pump()
     End Sub
 
-    Friend Sub ClickAt(ByVal ctl As Control, ByVal pt As Point)
-        FocusWindow(ctl.FindForm())
-        pt = ctl.PointToScreen(pt)
+    'A mouse click in the middle of a grid cell
+    Friend Sub ClickCell(ByVal grid As DataGridView, ByVal mColumn As String, ByVal mRow As Integer)
+        Dim cell As Rectangle = grid.GetCellDisplayRectangle(grid.Columns(mColumn).Index, mRow, False)
+        FocusWindow(grid.FindForm())
+        Dim pt As Point = grid.PointToScreen(New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
         Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
         Pump()
     End Sub
