@@ -23,12 +23,13 @@ Module ADWebAPIs
     'ADSETUP
     Public Function adsetup_getdata(ByVal msetupid As String) As DataTable
         mQuery = "Select * from adsetup where 1=1 "
-        adsetup_getdata = DBFunctions.GetDataSeq(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery)
+        If Len(Trim(msetupid)) > 0 Then mQuery = mQuery & "and setupid=@p0 "
+        adsetup_getdata = DBFunctions.GetDataSeq(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery, msetupid)
     End Function
     Public Function adsetup_update(ByVal msetupid As String, ByVal mstrUpdate As String) As String
-        mQuery = "Update adconfig "
-        mQuery = mQuery & "set " & mstrUpdate & " "
-        m_errmessage = DBFunctions.Exec_SQL(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery)
+        mQuery = "Update adsetup "
+        mQuery = mQuery & "set " & mstrUpdate & " where setupid=@p0 "
+        m_errmessage = DBFunctions.Exec_SQL(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery, msetupid)
         adsetup_update = m_errmessage
     End Function
 

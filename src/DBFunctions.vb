@@ -12,7 +12,8 @@ Module DBFunctions
         Return UCase(Trim(mType)) = "MYSQL"
     End Function
 
-    Private Function NewCommand(ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String) As DbCommand
+    'mParams are the values of @p0, @p1, ... in mQuery
+    Private Function NewCommand(ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String, ByVal ParamArray mParams() As Object) As DbCommand
         Dim cn As DbConnection
         If IsMySql(mType) Then
             cn = New MySqlConnection(mConnStr)
@@ -23,11 +24,17 @@ Module DBFunctions
         End If
         Dim cmd As DbCommand = cn.CreateCommand()
         cmd.CommandText = mQuery
+        For i As Integer = 0 To UBound(mParams)
+            Dim prm As DbParameter = cmd.CreateParameter()
+            prm.ParameterName = "@p" & i
+            prm.Value = mParams(i)
+            cmd.Parameters.Add(prm)
+        Next
         Return cmd
     End Function
 
-    Private Function FillTable(ByVal dt As DataTable, ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String) As DataTable
-        Using cmd As DbCommand = NewCommand(mType, mConnStr, mQuery), cn As DbConnection = cmd.Connection
+    Private Function FillTable(ByVal dt As DataTable, ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String, ByVal ParamArray mParams() As Object) As DataTable
+        Using cmd As DbCommand = NewCommand(mType, mConnStr, mQuery, mParams), cn As DbConnection = cmd.Connection
             Dim da As DbDataAdapter
             If IsMySql(mType) Then da = New MySqlDataAdapter(cmd) Else da = New SqlDataAdapter(cmd)
             da.Fill(dt)
@@ -40,18 +47,18 @@ Module DBFunctions
     End Function
 
     'The rows of a query, numbered from 1 in the column RowId
-    Public Function GetDataSeq(ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String) As DataTable
+    Public Function GetDataSeq(ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String, ByVal ParamArray mParams() As Object) As DataTable
         Dim dt As New DataTable
         Dim col As DataColumn = dt.Columns.Add("RowId", GetType(Integer))
         col.AutoIncrement = True
         col.AutoIncrementSeed = 1
-        Return FillTable(dt, mType, mConnStr, mQuery)
+        Return FillTable(dt, mType, mConnStr, mQuery, mParams)
     End Function
 
     'Runs a statement: "" when it worked, else the error text
-    Public Function Exec_SQL(ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String) As String
+    Public Function Exec_SQL(ByVal mType As String, ByVal mConnStr As String, ByVal mQuery As String, ByVal ParamArray mParams() As Object) As String
         Try
-            Using cmd As DbCommand = NewCommand(mType, mConnStr, mQuery), cn As DbConnection = cmd.Connection
+            Using cmd As DbCommand = NewCommand(mType, mConnStr, mQuery, mParams), cn As DbConnection = cmd.Connection
                 cn.Open()
                 cmd.ExecuteNonQuery()
             End Using

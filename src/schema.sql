@@ -74,11 +74,6 @@ CREATE TABLE adsetup (
   setupdesc VARCHAR(100)
 );
 
-CREATE TABLE adconfig (
-  setupid VARCHAR(10) NOT NULL PRIMARY KEY,
-  setupvalue VARCHAR(100)
-);
-
 -- The seed: this screen's menu row, and one administrator with every right on it
 INSERT INTO admenu (menuid, menudesc, moduleid, iscancel, notshow) VALUES ('ADUSERMANG', 'User Profile', 'AD', 0, 0);
 INSERT INTO adusers (userid, username, userpwd, emailid, usertype, userstatus, bdateentry, inactive, iscancel, userinvisible)

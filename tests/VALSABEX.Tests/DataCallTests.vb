@@ -26,12 +26,12 @@ Public Class DataCallTests
     End Sub
 
     <Fact>
-    Public Sub adsetup_ReadsTheSetupRows_UpdateSetsTheConfiguration()
-        Reset("INSERT INTO adsetup (setupid, setupdesc) VALUES ('S1', 'One'); INSERT INTO adconfig (setupid, setupvalue) VALUES ('S1', 'old');")
-        Dim dt As DataTable = ADWebAPIs.adsetup_getdata("")
-        Assert.Equal({1, "S1", "One"}, dt.Rows(0).ItemArray)
-        Assert.Equal("", ADWebAPIs.adsetup_update("", "setupvalue='new'"))
-        Assert.Equal("new", Query("SELECT setupvalue FROM adconfig").Rows(0).Item(0))
+    Public Sub adsetup_ReadsAndUpdatesThatSetupAlone()
+        Reset("INSERT INTO adsetup (setupid, setupdesc) VALUES ('S1', 'One'), ('S2', 'Two');")
+        Assert.Equal(2, ADWebAPIs.adsetup_getdata("").Rows.Count)
+        Assert.Equal("", ADWebAPIs.adsetup_update("S2", "setupdesc='New'"))
+        Assert.Equal({1, "S2", "New"}, ADWebAPIs.adsetup_getdata("S2").Rows(0).ItemArray)
+        Assert.Equal("One", ADWebAPIs.adsetup_getdata("S1").Rows(0).Item("setupdesc"))
     End Sub
 
     <Fact>
