@@ -1,7 +1,8 @@
 Option Explicit On
 Module ADWebAPIs
-    Dim mQuery As String = ""
-    Dim m_errmessage As String = ""
+    'each thread its own: web requests call these functions at the same time
+    <ThreadStatic> Dim mQuery As String
+    <ThreadStatic> Dim m_errmessage As String
 
     Private Function SqlText(ByVal mvalue As String) As String
         SqlText = Replace(mvalue, "'", "''")
