@@ -309,6 +309,11 @@ Public Class ADUserMang
         End If
         mQuery = "Select * from ADUsers where userid='" & SqlText(userid.Text) & "' "
         dt = ADWebAPIs.adusers_getdata(Trim(userid.Text))
+        If dt.Rows.Count > 0 And CurRec = vbEmpty Then
+            Dim sValid As VariantType = MsgBox("User Id already exists!", MsgBoxStyle.OkOnly, "WARNING")
+            userid.Focus()
+            Exit Sub
+        End If
         If dt.Rows.Count <= 0 Then
             mQuery = "Insert Into ADUsers"
             mQuery = mQuery & "(userid,iscancel) "

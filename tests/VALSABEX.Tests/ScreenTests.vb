@@ -106,6 +106,14 @@ Public Class ScreenTests
             Assert.Equal("DAVE", frm.userid.Text)
             Assert.True(frm.cmdNew.Enabled)
             Assert.False(frm.cmdSav.Enabled)
+            frm.cmdNew.PerformClick()
+            frm.userid.Text = "DAVE"
+            frm.username.Text = "Other"
+            frm.emailid.Text = "o@x"
+            frm.userpwd.Text = "pw"
+            Assert.Equal("User Id already exists!", MessageOf(Sub() frm.cmdSav.PerformClick()))
+            Assert.Equal("Dave", Query("SELECT username FROM adusers WHERE userid = 'DAVE'").Rows(0).Item(0))
+            Assert.Equal(1, Query("SELECT * FROM aduserauth WHERE userid = 'DAVE' AND alowadd").Rows.Count)
         End Using
     End Sub
 
