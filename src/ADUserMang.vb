@@ -116,7 +116,7 @@ Public Class ADUserMang
             islocked.Visible = False
             username.Text = ""
 
-            userpwd.Text = 1
+            userpwd.Text = ""
             emailid.Text = 0
             usertype.Checked = False
             Inactive.Checked = False
@@ -638,7 +638,7 @@ Public Class ADUserMang
             isCancel.Visible = False
             islocked.Visible = False
             username.Text = ""
-            userpwd.Text = 1
+            userpwd.Text = ""
             emailid.Text = 0
             usertype.Checked = False
             Inactive.Checked = False

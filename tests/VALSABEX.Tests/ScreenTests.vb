@@ -86,7 +86,7 @@ Public Class ScreenTests
         Reset(Menus)
         Using frm As ADUserMang = OpenScreen()
             frm.cmdNew.PerformClick()
-            Assert.Equal("", frm.userid.Text)
+            Assert.Equal({"", ""}, {frm.userid.Text, frm.userpwd.Text})
             Assert.False(frm.userid.ReadOnly)
             frm.userid.Text = "DAVE"
             frm.username.Text = "Dave"
@@ -142,7 +142,7 @@ Public Class ScreenTests
         Using frm As ADUserMang = OpenScreen()
             frm.cmdNext.PerformClick()
             frm.cmdCopy.PerformClick()
-            Assert.Equal("", frm.userid.Text)
+            Assert.Equal({"", ""}, {frm.userid.Text, frm.userpwd.Text})
             frm.userid.Text = "CAT"
             frm.username.Text = "Cat"
             frm.emailid.Text = "c@x"
