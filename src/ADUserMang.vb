@@ -166,6 +166,8 @@ Public Class ADUserMang
                     updtdate.text = IIf(IsDBNull(dt.Rows(0).Item("updtdate")), "", dt.Rows(0).Item("updtdate"))
                     cancuser.text = IIf(IsDBNull(dt.Rows(0).Item("cancuser")), "", dt.Rows(0).Item("cancuser"))
                     cancdate.text = IIf(IsDBNull(dt.Rows(0).Item("cancdate")), "", dt.Rows(0).Item("cancdate"))
+                    inactuser.Text = IIf(IsDBNull(dt.Rows(0).Item("inactuser")), "", dt.Rows(0).Item("inactuser"))
+                    inactdate.Text = IIf(IsDBNull(dt.Rows(0).Item("inactdate")), "", dt.Rows(0).Item("inactdate"))
 
                     username.Text = IIf(IsDBNull(dt.Rows(0).Item("username")), "", dt.Rows(0).Item("username"))
                     userpwd.Text = IIf(IsDBNull(dt.Rows(0).Item("userpwd")), "", dt.Rows(0).Item("userpwd"))
