@@ -3,7 +3,9 @@ Module HelpFunctions
     Public Function HelpShow(ByVal mField As String, ByVal mFormName As String, ByVal mCond As String, ByVal mRetField As String) As String
         Dim dt As DataTable = Nothing
         Select Case mFormName & "." & mField
-            Case "ADUserMang.userid" : dt = ADWebAPIs.GetADUsers()
+            Case "ADUserMang.userid"
+                dt = ADWebAPIs.GetADUsers()
+                dt.Columns.Remove("userpwd") 'the list shows no user's password
         End Select
         If dt Is Nothing Then Return ""
         Using frm As New HelpForm(dt, mRetField)

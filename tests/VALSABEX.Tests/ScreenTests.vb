@@ -40,11 +40,18 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub Find_ShowsThePickedUser_AndClosedWithoutPickChangesNothing()
+    Public Sub Find_ListsNoPasswords_ShowsThePickedUser_AndClosedWithoutPickChangesNothing()
         Reset(User("BOB") & User("CAROL"))
         Using frm As ADUserMang = OpenScreen()
-            WithDialog(Sub() frm.cmdFind.PerformClick(), Sub(f) f.Close())
+            Dim mColumns As New List(Of String)
+            WithDialog(Sub() frm.cmdFind.PerformClick(),
+                       Sub(f)
+                           mColumns.AddRange(CType(f.Controls(0), DataGridView).Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name))
+                           f.Close()
+                       End Sub)
             Assert.Equal("ADMIN", frm.userid.Text)
+            Assert.Contains("username", mColumns)
+            Assert.DoesNotContain("userpwd", mColumns)
             WithDialog(Sub() frm.cmdFind.PerformClick(),
                        Sub(f)
                            Dim grid As DataGridView = f.Controls(0)
