@@ -601,31 +601,31 @@ Public Class ADUserMang
         PopulateDataGridView()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BView.Click
+    Private Sub BView_Click(sender As Object, e As EventArgs) Handles BView.Click
         For I = 0 To Me.DataGridView1.Rows.Count - 1
             DataGridView1.Rows(I).Cells(3).Value = 1
         Next
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles BAdd.Click
+    Private Sub BAdd_Click(sender As Object, e As EventArgs) Handles BAdd.Click
         For I = 0 To Me.DataGridView1.Rows.Count - 1
             DataGridView1.Rows(I).Cells(4).Value = 1
         Next
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles BEdt.Click
+    Private Sub BEdt_Click(sender As Object, e As EventArgs) Handles BEdt.Click
         For I = 0 To Me.DataGridView1.Rows.Count - 1
             DataGridView1.Rows(I).Cells(5).Value = 1
         Next
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles BDel.Click
+    Private Sub BDel_Click(sender As Object, e As EventArgs) Handles BDel.Click
         For I = 0 To Me.DataGridView1.Rows.Count - 1
             DataGridView1.Rows(I).Cells(6).Value = 1
         Next
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles BPrnt.Click
+    Private Sub BPrnt_Click(sender As Object, e As EventArgs) Handles BPrnt.Click
         For I = 0 To Me.DataGridView1.Rows.Count - 1
             DataGridView1.Rows(I).Cells(7).Value = 1
         Next
