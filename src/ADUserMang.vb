@@ -28,7 +28,7 @@ Public Class ADUserMang
         Dim Enter As Boolean
         Select Case keyCode
             Case Keys.Enter
-                Dim ctrlName As String = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Dim ctrlName As String = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 If ctrlName = ("NumericUpDown".ToUpper) Then
                     SendKeys.Send("{tab}")
                     Enter = True
@@ -290,19 +290,19 @@ Public Class ADUserMang
         Dim jj As Integer
         DataGridView1.EndEdit()
         If misErrors <= 0 And Len(Trim(userid.Text)) <= 0 Then
-            Dim sValid As VariantType = MsgBox("User Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(username.Text)) <= 0 Then
-            Dim sValid As VariantType = MsgBox("User Name not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Name not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(emailid.Text)) <= 0 Then
-            Dim sValid As VariantType = MsgBox("eMail Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("eMail Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(userpwd.Text)) <= 0 Then
-            Dim sValid As VariantType = MsgBox("User Password not written correctly!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Password not written correctly!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors > 0 Then
@@ -312,7 +312,7 @@ Public Class ADUserMang
         mQuery = "Select * from ADUsers where userid='" & SqlText(userid.Text) & "' "
         dt = ADWebAPIs.adusers_getdata(Trim(userid.Text))
         If dt.Rows.Count > 0 And CurRec = vbEmpty Then
-            Dim sValid As VariantType = MsgBox("User Id already exists!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Id already exists!", MsgBoxStyle.OkOnly, "WARNING")
             userid.Focus()
             Exit Sub
         End If
