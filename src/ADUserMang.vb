@@ -25,39 +25,39 @@ Public Class ADUserMang
     Private oldCode As String = ""
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
         Dim keyCode As Keys = CType(msg.WParam.ToInt32(), Keys)
-        Dim Enter As Boolean
+        Dim Handled As Boolean
         Select Case keyCode
             Case Keys.Enter
                 Dim ctrlName As String = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 If ctrlName = ("NumericUpDown".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("TextBox".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("RadioButton".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("DateTimePicker".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("ComboBox".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("Checkbox".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("TabControl".ToUpper) Then
                     SendKeys.Send("{tab}")
-                    Enter = True
+                    Handled = True
                 ElseIf ctrlName = ("Splitcontainer".ToUpper) Then
                 Else
-                    Enter = MyBase.ProcessCmdKey(msg, keyData)
+                    Handled = MyBase.ProcessCmdKey(msg, keyData)
                 End If
             Case Else
-                Enter = MyBase.ProcessCmdKey(msg, keyData)
+                Handled = MyBase.ProcessCmdKey(msg, keyData)
         End Select
-        Return Enter
+        Return Handled
     End Function
 
     Private Sub ADUsers_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
